@@ -671,8 +671,9 @@ Public Class targetes2
                 MsgBox("Aquesta paraula ja estava a l'últim nivell.", 64, "Felicitats !")
             Else
                 Modificar(True)
-                ' Steps past the card and its alternatives.
-                gTargetaActual(gNivell) += 1 + gNAlternatives
+                ' Back to the moved card's position, where the card that followed its group now
+                ' stands.
+                gTargetaActual(gNivell) -= gNAlternatives
                 SeguentTargeta()
             End If
         End If
@@ -688,7 +689,7 @@ Public Class targetes2
                 MsgBox("Aquesta paraula ja estava al primer nivell.", 64, "Malament !")
             Else
                 Modificar(False)
-                gTargetaActual(gNivell) += 1 + gNAlternatives
+                gTargetaActual(gNivell) -= gNAlternatives
                 SeguentTargeta()
             End If
         End If
