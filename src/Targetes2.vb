@@ -811,7 +811,7 @@ Public Class targetes2
     ''' The two branches must stay exact opposites, so that toggling back restores the original
     ''' positions. DE controls move up 80 and CA controls move down 80, or the reverse.
     ''' </summary>
-    Private Sub CheckBox3_CheckStateChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckStateChanged
+    Private Sub CheckBox3_CheckStateChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
         If CheckBox3.Checked = True Then
             TextBox1.Top -= 80
             TextBox2.Top -= 80
@@ -829,11 +829,11 @@ Public Class targetes2
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckStateChanged
+    Private Sub CheckBox1_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         Panel3.Visible = Not (CheckBox1.Checked)
     End Sub
 
-    Private Sub CheckBox2_CheckStateChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckStateChanged
+    Private Sub CheckBox2_CheckStateChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         Panel4.Visible = Not ((CheckBox2.Checked))
     End Sub
 
@@ -844,7 +844,7 @@ Public Class targetes2
     ''' <summary>
     ''' Same rule as CheckBox3, with an offset of 88 between the two card panels and their covers.
     ''' </summary>
-    Private Sub CheckBox4_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckStateChanged
+    Private Sub CheckBox4_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
         If CheckBox4.Checked = True Then
             Panel2.Top -= 88
             Panel3.Top -= 88
@@ -948,7 +948,7 @@ Public Class targetes2
             CheckBox2.Checked = CBool(lFile.ReadLine)
             Dim lb As Boolean
             lb = CBool(lFile.ReadLine)
-            ' CheckStateChanged shifts controls by a fixed offset, so the value is assigned only
+            ' CheckedChanged shifts controls by a fixed offset, so the value is assigned only
             ' when it differs. Assigning the same value must not shift the layout a second time.
             If lb <> CBool(CheckBox3.Checked) Then CheckBox3.Checked = lb
             lb = CBool(lFile.ReadLine)

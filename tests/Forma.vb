@@ -40,8 +40,18 @@ Public MustInherit Class Forma
     End Sub
 
     ''' <summary>A card line in the file's column layout: DE, article, category, CA, article, level.</summary>
-    Protected Shared Function Mot(ByVal De As String, ByVal ArtDe As String, ByVal Cat As String, ByVal Ca As String, ByVal ArtCa As String, ByVal Nivell As Integer) As String
-        Return String.Join(vbTab, De, ArtDe, Cat, Ca, ArtCa, "", "", Nivell, "", "", "01-12-2026 10:00:00", "u")
+    Protected Shared Function Mot(ByVal De As String, ByVal ArtDe As String, ByVal Cat As String, ByVal Ca As String, ByVal ArtCa As String, ByVal Nivell As Integer, Optional ByVal NotaDe As String = "", Optional ByVal NotaCa As String = "", Optional ByVal Data As String = "01-12-2026 10:00:00") As String
+        Return String.Join(vbTab, De, ArtDe, Cat, Ca, ArtCa, NotaDe, NotaCa, Nivell, "", "", Data, "u")
+    End Function
+
+    Protected Const Capcalera As String = "DE" & vbTab & "Art" & vbTab & "Kat." & vbTab & "CA" & vbTab & "Art" & vbTab & "Coment1" & vbTab & "Coment2" & vbTab & "Nivell" & vbTab & vbTab & vbTab & "Data" & vbTab & "Usuari"
+
+    Protected Function Nivells() As String()
+        Return Linies().Skip(1).Select(Function(l) l.Split(ControlChars.Tab)(7)).ToArray()
+    End Function
+
+    Protected Function Botons() As String()
+        Return {F.BNivell1.Text, F.BNivell2.Text, F.BNivell3.Text, F.BNivell4.Text, F.BNivell5.Text}
     End Function
 
     Protected Function Linies() As String()
