@@ -1064,6 +1064,7 @@ Public Class targetes2
         Dim File As StreamReader = System.IO.File.OpenText(TextBoxConfig0.Text)
         TResultats.Text = ""
         lCA = Trim(TCerca.Text)
+        ' The term is folded by flexibleDe, so the CA word goes through it too after flexibleCa.
         If CFlexibleCaracters.Checked = True Then lCA = flexibleDe(lCA)
         Do While File.Peek >= 0
             lText = File.ReadLine
@@ -1078,7 +1079,7 @@ Public Class targetes2
             If RCa.Checked = True Then
                 lParaules = Split(lText, vbTab)
                 If CFlexibleCaracters.Checked = True Then
-                    lParaula = flexibleCa(lParaules(3))
+                    lParaula = flexibleDe(flexibleCa(lParaules(3)))
                 Else
                     lParaula = lParaules(3)
                 End If
@@ -1087,7 +1088,7 @@ Public Class targetes2
                 lParaules = Split(lText, vbTab)
                 If CFlexibleCaracters.Checked = True Then
                     lParaules(0) = flexibleDe(lParaules(0))
-                    lParaules(3) = flexibleCa(lParaules(3))
+                    lParaules(3) = flexibleDe(flexibleCa(lParaules(3)))
                 End If
                 ' Both words are joined into one string, so a single InStr covers both languages.
                 lParaula = lParaules(0) & 9 & lParaules(3)
