@@ -1,10 +1,14 @@
 Public Class AfegirTests
     Inherits Forma
 
-    Private Sub Omplir(ByVal De As String, ByVal Ca As String)
+    Private Sub Omplir(ByVal De As String, ByVal Ca As String, Optional ByVal ArticlesINotes As Boolean = False)
         F.TextBox1.Text = De
         F.TextBox3.Text = Ca
         F.ListBoxCategoria.SelectedIndex = 0
+        If ArticlesINotes Then
+            F.ListBoxDE.SelectedIndex = 2 : F.ListBoxCA.SelectedIndex = 1
+            F.TextBox2.Text = "Heim" : F.TextBox4.Text = "llar"
+        End If
     End Sub
 
     Private Function Camps() As String()
@@ -14,9 +18,7 @@ Public Class AfegirTests
     <Fact>
     Sub AfegirCreaElFitxerIAfegeixUnaLinia()
         Obrir()
-        Omplir(" Haus ", "casa")
-        F.ListBoxDE.SelectedIndex = 2 : F.ListBoxCA.SelectedIndex = 1
-        F.TextBox2.Text = "Heim" : F.TextBox4.Text = "llar"
+        Omplir(" Haus ", "casa", True)
         F.BAfegir.PerformClick()
         Assert.Equal({"Creat fitxer de Base de Dades nou, ja que fitxer encara no existia."}, Missatges)
         Assert.Equal(Capcalera, Linies()(0))
@@ -142,9 +144,7 @@ Public Class AfegirTests
     <Fact>
     Sub BorrarBuidaElsCamps()
         Obrir()
-        Omplir("Haus", "casa")
-        F.ListBoxDE.SelectedIndex = 2 : F.ListBoxCA.SelectedIndex = 1
-        F.TextBox2.Text = "Heim" : F.TextBox4.Text = "llar"
+        Omplir("Haus", "casa", True)
         F.BBorrar.PerformClick()
         Assert.Equal({"", "", "", "", "", "", ""}, Camps())
     End Sub
