@@ -6,6 +6,10 @@ Public Class CercaTests
         F.CFlexibleCerca.Checked = Flexible
         F.TCerca.Text = Terme
         F.BCerca.PerformClick()
+        Return Resultats()
+    End Function
+
+    Private Function Resultats() As String()
         Return F.TResultats.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
@@ -46,7 +50,7 @@ Public Class CercaTests
     Sub EnterAlCampDeCercaCerca()
         F.TCerca.Text = "sammlung"
         Llanca(F.TCerca, "OnKeyUp", New KeyEventArgs(Keys.Enter))
-        Assert.Equal({"Nom" & vbTab & "die Sammlung" & vbTab & "la Col·lecció"}, F.TResultats.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.Equal({"Nom" & vbTab & "die Sammlung" & vbTab & "la Col·lecció"}, Resultats())
     End Sub
 
 End Class

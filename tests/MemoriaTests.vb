@@ -5,8 +5,7 @@ Public Class MemoriaTests
     Sub SiMostraLaTargetaQueSeguiaLaMoguda()
         Obrir()
         Mots(Mot("Haus", "das", "Nom", "casa", "la", 1), Mot("Katze", "die", "Nom", "gat", "el", 1), Mot("Kater", "der", "Nom", "gat", "el", 1), Mot("Grüße", "pl.", "Nom", "salutacions", "les", 1))
-        F.TabControl1.SelectedIndex = 3
-        F.BNivell1.PerformClick()
+        Nivell(F.BNivell1)
         Assert.Equal("la casa", F.LMot1.Text)
         Assert.Equal("1 / 4", F.LEstat.Text)
         F.BSi.PerformClick()
