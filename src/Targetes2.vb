@@ -911,10 +911,10 @@ Public Class targetes2
             Loop
             lParaules = Split(lText, vbTab)
             TextBox1.Text = lParaules(0)
-            ListBoxDE.Text = lParaules(1)
+            ListBoxDE.SelectedIndex = ListBoxDE.FindStringExact(lParaules(1))
             ListBoxCategoria.Text = lParaules(2)
             TextBox3.Text = lParaules(3)
-            ListBoxCA.Text = lParaules(4)
+            ListBoxCA.SelectedIndex = ListBoxCA.FindStringExact(lParaules(4))
             TextBox2.Text = lParaules(5)
             TextBox4.Text = lParaules(6)
 

@@ -159,6 +159,11 @@ Public Class AfegirTests
         Assert.Equal(3, File.ReadAllLines(Llista & ".tmp2.txt").Length)
         Assert.Equal({"Katze", "die", "Nom", "gat", "el", "Tier", "animal"}, Camps())
         Assert.Equal("Entrada recuperada", F.Label1.Text)
+        Assert.Equal({1, 0}, {F.ListBoxDE.SelectedIndex, F.ListBoxCA.SelectedIndex})
+        F.BBorrar.PerformClick()
+        Omplir("gut", "bo")
+        F.BAfegir.PerformClick()
+        Assert.Equal({"", ""}, Linies()(2).Split(ControlChars.Tab).Where(Function(c, i) i = 1 Or i = 4))
     End Sub
 
     <Fact>
