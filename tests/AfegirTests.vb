@@ -65,33 +65,33 @@ Public Class AfegirTests
         Assert.Equal(3, Linies().Length)
     End Sub
 
+    ''' <summary>Types a text into a field and leaves it.</summary>
+    Private Sub Deixar(ByVal Camp As TextBox, ByVal Text As String)
+        Camp.Text = Text
+        Llanca(Camp, "OnLostFocus", EventArgs.Empty)
+    End Sub
+
     <Fact>
     Sub DeixarElCampDeTreuLArticleIDiuLaCategoria()
         Obrir()
-        F.TextBox1.Text = "e katze"
-        Llanca(F.TextBox1, "OnLostFocus", EventArgs.Empty)
+        Deixar(F.TextBox1, "e katze")
         Assert.Equal({"Katze", "die", "Nom"}, Camps().Take(3))
-        F.TextBox1.Text = "r hund"
-        Llanca(F.TextBox1, "OnLostFocus", EventArgs.Empty)
+        Deixar(F.TextBox1, "r hund")
         Assert.Equal("r hund", F.TextBox1.Text)
         F.ListBoxCategoria.SelectedIndex = -1 : F.ListBoxDE.SelectedIndex = -1
-        F.TextBox1.Text = "laufen"
-        Llanca(F.TextBox1, "OnLostFocus", EventArgs.Empty)
+        Deixar(F.TextBox1, "laufen")
         Assert.Equal({"laufen", "", "Verb"}, Camps().Take(3))
     End Sub
 
     <Fact>
     Sub DeixarElCampCaTreuLArticleIDiuVerb()
         Obrir()
-        F.TextBox3.Text = "la casa"
-        Llanca(F.TextBox3, "OnLostFocus", EventArgs.Empty)
+        Deixar(F.TextBox3, "la casa")
         Assert.Equal({"", "casa", "la"}, Camps().Skip(2).Take(3))
-        F.TextBox3.Text = "cantar"
-        Llanca(F.TextBox3, "OnLostFocus", EventArgs.Empty)
+        Deixar(F.TextBox3, "cantar")
         Assert.Equal("Verb", F.ListBoxCategoria.Text)
         F.ListBoxCategoria.SelectedIndex = 2
-        F.TextBox3.Text = "partir"
-        Llanca(F.TextBox3, "OnLostFocus", EventArgs.Empty)
+        Deixar(F.TextBox3, "partir")
         Assert.Equal("Adj", F.ListBoxCategoria.Text)
     End Sub
 
