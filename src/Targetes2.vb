@@ -1064,10 +1064,14 @@ Public Class targetes2
         Dim File As StreamReader = System.IO.File.OpenText(TextBoxConfig0.Text)
         TResultats.Text = ""
         lCA = Trim(TCerca.Text)
-        ' The term is folded by flexibleDe, so the CA word goes through it too after flexibleCa.
+        ' The term is folded as the words it is compared with: by flexibleCa and then flexibleDe,
+        ' or by flexibleDe alone when only DE words are searched.
+        If CFlexibleCaracters.Checked = True And RDe.Checked = False Then lCA = flexibleCa(lCA)
         If CFlexibleCaracters.Checked = True Then lCA = flexibleDe(lCA)
         Do While File.Peek >= 0
             lText = File.ReadLine
+            ' afegirResultat needs seven fields, so a blank or short line is passed over.
+            If UBound(Split(lText, vbTab)) < 6 Then Continue Do
             If RDe.Checked = True Then
                 lParaules = Split(lText, vbTab)
                 If CFlexibleCaracters.Checked = True Then
@@ -1087,7 +1091,7 @@ Public Class targetes2
             If RTot.Checked = True Then
                 lParaules = Split(lText, vbTab)
                 If CFlexibleCaracters.Checked = True Then
-                    lParaules(0) = flexibleDe(lParaules(0))
+                    lParaules(0) = flexibleDe(flexibleCa(lParaules(0)))
                     lParaules(3) = flexibleDe(flexibleCa(lParaules(3)))
                 End If
                 ' Both words are joined into one string, so a single InStr covers both languages.

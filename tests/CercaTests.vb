@@ -31,6 +31,8 @@ Public Class CercaTests
     Sub ElsCaractersFlexiblesIgualenLesGrafies()
         Assert.Equal({"Frase" & vbTab & "pl. Grüße" & vbTab & "les salutacions"}, Cercar("gruesse", F.RTot))
         Assert.Single(Cercar("col.leccio", F.RCa))
+        Assert.Single(Cercar("Col·lecció", F.RCa))
+        Assert.Single(Cercar("Col·lecció", F.RTot))
         Assert.Single(Cercar("poema", F.RCa))
         Assert.Single(Cercar("poema", F.RTot))
         F.CFlexibleCaracters.Checked = False
@@ -44,6 +46,13 @@ Public Class CercaTests
         Assert.Single(Cercar("katze", F.RTot, False))
         Assert.Single(Cercar("gat", F.RCa, False))
         Assert.Empty(Cercar("ga", F.RCa, False))
+    End Sub
+
+    <Fact>
+    Sub UnaLiniaBuidaOCurtaNoAturaLaCerca()
+        Mots(Capcalera, "", "Katze", Mot("Katze", "die", "Nom", "gat", "el", 1))
+        Assert.Single(Cercar("katz", F.RTot))
+        Assert.Single(Cercar("katz", F.RDe))
     End Sub
 
     <Fact>
