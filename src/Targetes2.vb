@@ -66,7 +66,7 @@ Public Class targetes2
                     EsborrarCamps()
                 End If
             End If
-            TextBox3.Focus()
+            TextBox1.Focus()
         End If
     End Sub
 
@@ -583,12 +583,14 @@ Public Class targetes2
     ''' copied unchanged, in order.
     ''' </summary>
     Private Sub Modificar(ByVal Correcte As Boolean)
+        Dim File As StreamReader = Nothing
+        Dim lWriter As StreamWriter = Nothing
         Try
             Dim lParaules() As String
             Dim lNivellLinia As Long
             Dim lText As String
-            Dim File As StreamReader = System.IO.File.OpenText(TextBoxConfig0.Text)
-            Dim lWriter As StreamWriter = System.IO.File.CreateText(TextBoxConfig0.Text & ".tmp.txt")
+            File = System.IO.File.OpenText(TextBoxConfig0.Text)
+            lWriter = System.IO.File.CreateText(TextBoxConfig0.Text & ".tmp.txt")
             Dim lContador As Long = 0
             For X As Long = 0 To gNAlternatives
                 ' lContador counts lines at gNivell as they stood in the file before the change.
@@ -661,6 +663,8 @@ Public Class targetes2
             System.IO.File.Move(TextBoxConfig0.Text & ".tmp.txt", TextBoxConfig0.Text)
 
         Catch ex As Exception
+            If lWriter IsNot Nothing Then lWriter.Close()
+            If File IsNot Nothing Then File.Close()
             Beep() : MsgBox("Error amb el fitxer de la base de Dades.")
         End Try
     End Sub
