@@ -159,7 +159,7 @@ Public Class targetes2
 #Region "Form Otros"
 
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BGuardar.Click
+    Private Sub BGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BGuardar.Click
         ' Style 1 shows OK and Cancel, and a result of 1 means OK.
         If MsgBox("Guardar Canvis segur?", 1, "Guardar:") = 1 Then
             Dim lWriter As StreamWriter
@@ -268,7 +268,7 @@ Public Class targetes2
         InputPanelEscriure.Enabled = True
     End Sub
 
-    Private Sub BNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrar.Click
+    Private Sub BBorrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBorrar.Click
         EsborrarCamps()
         If CheckBox3.Checked = True Then
             TextBox1.Focus()
@@ -525,7 +525,7 @@ Public Class targetes2
     ''' The start time is saved at once, so it is kept even if the program is closed mid-review. The
     ''' label shows "(0)" days right after.
     ''' </summary>
-    Private Sub BNivell1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNivell1.Click
+    Private Sub BNivell1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNivell1.Click
         gNivell = 1
         gDataNivell(0) = Now
         GuardarConfig()
@@ -686,7 +686,7 @@ Public Class targetes2
             TabControl1.SelectedIndex = 3
         End If
     End Sub
-    Private Sub BNo_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNo.Click
+    Private Sub BNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNo.Click
         If gTargetesTotal(gNivell) > 0 Then
             ' Level 1 is the bottom, so the card is not moved.
             If gNivell <= 1 Then
@@ -714,7 +714,7 @@ Public Class targetes2
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         MsgBox("Programa desarrollat per Dramelio Obderex." & Chr(13) & "Tots els drets Reservats" & Chr(13) & "Desarrollat per facilitar les colavoracions amb el diccionari GPL www.diccionari.de", 64, "En quant a Targetes..")
     End Sub
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         TabControl1.SelectedIndex = 3
     End Sub
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
@@ -815,7 +815,7 @@ Public Class targetes2
     ''' The two branches must stay exact opposites, so that toggling back restores the original
     ''' positions. DE controls move up 80 and CA controls move down 80, or the reverse.
     ''' </summary>
-    Private Sub CheckBox3_CheckStateChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
+    Private Sub CheckBox3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
         If CheckBox3.Checked = True Then
             TextBox1.Top -= 80
             TextBox2.Top -= 80
@@ -833,11 +833,11 @@ Public Class targetes2
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         Panel3.Visible = Not (CheckBox1.Checked)
     End Sub
 
-    Private Sub CheckBox2_CheckStateChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         Panel4.Visible = Not ((CheckBox2.Checked))
     End Sub
 
@@ -848,7 +848,7 @@ Public Class targetes2
     ''' <summary>
     ''' Same rule as CheckBox3, with an offset of 88 between the two card panels and their covers.
     ''' </summary>
-    Private Sub CheckBox4_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
+    Private Sub CheckBox4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
         If CheckBox4.Checked = True Then
             Panel2.Top -= 88
             Panel3.Top -= 88
