@@ -132,11 +132,11 @@ Public Class targetes2
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Dim File As StreamReader
-            File = System.IO.File.OpenText(TextBoxConfig0.Text)
+            Dim lFile As StreamReader
+            lFile = File.OpenText(TextBoxConfig0.Text)
             TextBoxLlistat.Text = ""
-            TextBoxLlistat.Text = File.ReadToEnd
-            File.Close()
+            TextBoxLlistat.Text = lFile.ReadToEnd
+            lFile.Close()
         Catch ex As Exception
             Beep() : MsgBox("Error: No es pot carregar el fitxer de base de dades.")
         End Try
@@ -391,23 +391,23 @@ Public Class targetes2
     ''' records how many there are, so the next step can skip them.
     ''' </summary>
     Private Sub SeguentTargeta()
-        Dim lParaula1 As String = ""
-        Dim lParaula2 As String = ""
+        Dim lAlternativesDe As String = ""
+        Dim lAlternativesCa As String = ""
         If gTargetesTotal(gNivell) > 0 Then
             Dim lNivellLinia As Long
             gNAlternatives = 0
             Dim lSplit1() As String
             Dim lSplit2() As String
             If gTargetaActual(gNivell) <= 0 Then gTargetaActual(gNivell) = 1
-            Dim File As StreamReader
-            File = System.IO.File.OpenText(TextBoxConfig0.Text)
+            Dim lFile As StreamReader
+            lFile = File.OpenText(TextBoxConfig0.Text)
             Dim lText As String
             lNivellLinia = 0
             Dim lContador As Long = 0
             ' Lines of other levels are read but not counted. The loop stops as soon as the target
             ' is reached, so lSplit1 then holds exactly that card.
-            Do While (File.Peek >= 0 And lContador < gTargetaActual(gNivell))
-                lText = File.ReadLine
+            Do While (lFile.Peek >= 0 And lContador < gTargetaActual(gNivell))
+                lText = lFile.ReadLine
                 lSplit1 = Split(lText, vbTab)
                 Try
                     lNivellLinia = Val(lSplit1(7))
@@ -418,8 +418,8 @@ Public Class targetes2
             Loop
             ' Only same-level lines can extend or end the group. The first same-level line that
             ' shares neither word ends the scan. Lines of other levels in between are passed over.
-            Do While File.Peek >= 0
-                lText = File.ReadLine
+            Do While lFile.Peek >= 0
+                lText = lFile.ReadLine
                 lSplit2 = Split(lText, vbTab)
                 Try
                     lNivellLinia = Val(lSplit2(7))
@@ -430,28 +430,28 @@ Public Class targetes2
                     ' Any line reaching here has at least eight fields, because column 7 was
                     ' parsed as the current level.
                     If LCase(Trim(lSplit2(0))) = LCase(Trim(lSplit1(0))) Then
-                        lParaula2 &= "|"
+                        lAlternativesCa &= "|"
                         lSplit2(4) = LTrim(lSplit2(4))
-                        lParaula2 &= lSplit2(4) & " "
-                        lParaula2 &= lSplit2(3)
+                        lAlternativesCa &= lSplit2(4) & " "
+                        lAlternativesCa &= lSplit2(3)
                         gNAlternatives += 1
                     ElseIf LCase(Trim(lSplit2(3))) = LCase(Trim(lSplit1(3))) Then
-                        lParaula1 &= "|"
+                        lAlternativesDe &= "|"
                         lSplit2(1) = LTrim(lSplit2(1))
-                        lParaula1 &= lSplit2(1) & " "
-                        lParaula1 &= lSplit2(0)
+                        lAlternativesDe &= lSplit2(1) & " "
+                        lAlternativesDe &= lSplit2(0)
                         gNAlternatives += 1
                     Else
                         Exit Do
                     End If
                 End If
             Loop
-            File.Close()
+            lFile.Close()
             ' lContador reaches the target only when the card exists. Otherwise the level held
             ' fewer cards than the position asked for.
             If lContador = gTargetaActual(gNivell) Then 'OK Fitxer no vuit
-                LMot2Mostrar(lSplit1(1) & " " & lSplit1(0) & lParaula1)
-                LMot1Mostrar(lSplit1(4) & " " & lSplit1(3) & lParaula2)
+                LMot2Mostrar(lSplit1(1) & " " & lSplit1(0) & lAlternativesDe)
+                LMot1Mostrar(lSplit1(4) & " " & lSplit1(3) & lAlternativesCa)
                 LCom2.Text = lSplit1(5)
                 LCom1.Text = lSplit1(2) & " " & lSplit1(6)
                 ' The panel colour marks the DE gender. Any other article keeps Panel1's colour.
@@ -583,21 +583,21 @@ Public Class targetes2
     ''' copied unchanged, in order.
     ''' </summary>
     Private Sub Modificar(ByVal Correcte As Boolean)
-        Dim File As StreamReader = Nothing
+        Dim lFile As StreamReader = Nothing
         Dim lWriter As StreamWriter = Nothing
         Try
             Dim lParaules() As String
             Dim lNivellLinia As Long
             Dim lText As String
-            File = System.IO.File.OpenText(TextBoxConfig0.Text)
-            lWriter = System.IO.File.CreateText(TextBoxConfig0.Text & ".tmp.txt")
+            lFile = File.OpenText(TextBoxConfig0.Text)
+            lWriter = File.CreateText(TextBoxConfig0.Text & ".tmp.txt")
             Dim lContador As Long = 0
             For X As Long = 0 To gNAlternatives
                 ' lContador counts lines at gNivell as they stood in the file before the change.
                 ' The target line itself is not copied here; it is written after its level is
                 ' changed.
-                Do While File.Peek >= 0 And lContador < gTargetaActual(gNivell)
-                    lText = File.ReadLine
+                Do While lFile.Peek >= 0 And lContador < gTargetaActual(gNivell)
+                    lText = lFile.ReadLine
                     lParaules = Split(lText, vbTab)
                     Try
                         lNivellLinia = Val(lParaules(7))
@@ -649,22 +649,22 @@ Public Class targetes2
             ' This undoes the last increment, so the position points at the last line changed.
             gTargetaActual(gNivell) -= 1
             ' The rest of the file is copied in one block after the last changed line.
-            lWriter.Write(File.ReadToEnd)
-            File.Close()
+            lWriter.Write(lFile.ReadToEnd)
+            lFile.Close()
             lWriter.Flush()
             lWriter.Close()
             ' File.Move throws if the destination exists, so the old backup is deleted first. The
             ' previous database survives as ".tmp2.txt" until the next rewrite.
-            If System.IO.File.Exists(TextBoxConfig0.Text & ".tmp2.txt") Then
-                System.IO.File.Delete(TextBoxConfig0.Text & ".tmp2.txt")
+            If File.Exists(TextBoxConfig0.Text & ".tmp2.txt") Then
+                File.Delete(TextBoxConfig0.Text & ".tmp2.txt")
             End If
-            System.IO.File.Move(TextBoxConfig0.Text, TextBoxConfig0.Text & ".tmp2.txt")
+            File.Move(TextBoxConfig0.Text, TextBoxConfig0.Text & ".tmp2.txt")
             ' The new file replaces the database only after the temp file is complete and closed.
-            System.IO.File.Move(TextBoxConfig0.Text & ".tmp.txt", TextBoxConfig0.Text)
+            File.Move(TextBoxConfig0.Text & ".tmp.txt", TextBoxConfig0.Text)
 
         Catch ex As Exception
             If lWriter IsNot Nothing Then lWriter.Close()
-            If File IsNot Nothing Then File.Close()
+            If lFile IsNot Nothing Then lFile.Close()
             Beep() : MsgBox("Error amb el fitxer de la base de Dades.")
         End Try
     End Sub
@@ -903,15 +903,15 @@ Public Class targetes2
     Private Sub BDesfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BDesfer.Click
         Dim lParaules() As String
         Dim lText As String
-        Dim File As StreamReader = System.IO.File.OpenText(TextBoxConfig0.Text)
+        Dim lFile As StreamReader = File.OpenText(TextBoxConfig0.Text)
         Dim lWriter As StreamWriter
         Try
-            lWriter = System.IO.File.CreateText(TextBoxConfig0.Text & ".tmp.txt")
-            Do While File.Peek >= 0
-                lText = File.ReadLine
+            lWriter = File.CreateText(TextBoxConfig0.Text & ".tmp.txt")
+            Do While lFile.Peek >= 0
+                lText = lFile.ReadLine
                 ' Peek after ReadLine writes a line only when another line follows it. The last
                 ' line is therefore left out of the temp file and stays in lText.
-                If File.Peek >= 0 Then lWriter.WriteLine(lText)
+                If lFile.Peek >= 0 Then lWriter.WriteLine(lText)
             Loop
             lParaules = Split(lText, vbTab)
             TextBox1.Text = lParaules(0)
@@ -922,18 +922,18 @@ Public Class targetes2
             TextBox2.Text = lParaules(5)
             TextBox4.Text = lParaules(6)
 
-            File.Close()
+            lFile.Close()
             lWriter.Flush()
             lWriter.Close()
-            If System.IO.File.Exists(TextBoxConfig0.Text & ".tmp2.txt") Then
-                System.IO.File.Delete(TextBoxConfig0.Text & ".tmp2.txt")
+            If File.Exists(TextBoxConfig0.Text & ".tmp2.txt") Then
+                File.Delete(TextBoxConfig0.Text & ".tmp2.txt")
             End If
-            System.IO.File.Move(TextBoxConfig0.Text, TextBoxConfig0.Text & ".tmp2.txt")
-            System.IO.File.Move(TextBoxConfig0.Text & ".tmp.txt", TextBoxConfig0.Text)
+            File.Move(TextBoxConfig0.Text, TextBoxConfig0.Text & ".tmp2.txt")
+            File.Move(TextBoxConfig0.Text & ".tmp.txt", TextBoxConfig0.Text)
             Label1.Text = "Entrada recuperada"
         Catch ex As Exception
             MsgBox("No es pot recuperar l'ultima targeta enregistrada", , "Desfer:")
-            File.Close()
+            lFile.Close()
             lWriter.Close()
         End Try
 
@@ -1064,16 +1064,16 @@ Public Class targetes2
         Dim lParaules() As String
         Dim lParaula As String
         Dim lText As String
-        Dim lCA As String
-        Dim File As StreamReader = System.IO.File.OpenText(TextBoxConfig0.Text)
+        Dim lTerme As String
+        Dim lFile As StreamReader = File.OpenText(TextBoxConfig0.Text)
         TResultats.Text = ""
-        lCA = Trim(TCerca.Text)
+        lTerme = Trim(TCerca.Text)
         ' The term is folded as the words it is compared with: by flexibleCa and then flexibleDe,
         ' or by flexibleDe alone when only DE words are searched.
-        If CFlexibleCaracters.Checked = True And RDe.Checked = False Then lCA = flexibleCa(lCA)
-        If CFlexibleCaracters.Checked = True Then lCA = flexibleDe(lCA)
-        Do While File.Peek >= 0
-            lText = File.ReadLine
+        If CFlexibleCaracters.Checked = True And RDe.Checked = False Then lTerme = flexibleCa(lTerme)
+        If CFlexibleCaracters.Checked = True Then lTerme = flexibleDe(lTerme)
+        Do While lFile.Peek >= 0
+            lText = lFile.ReadLine
             ' afegirResultat needs seven fields, so a blank or short line is passed over.
             If UBound(Split(lText, vbTab)) < 6 Then Continue Do
             If RDe.Checked = True Then
@@ -1103,29 +1103,29 @@ Public Class targetes2
             End If
             ' CompareMethod.Text ignores case. An empty search term makes InStr return 1, so every
             ' line with a non-empty word matches, the header included.
-            If InStr(lParaula, lCA, CompareMethod.Text) <> 0 Then
+            If InStr(lParaula, lTerme, CompareMethod.Text) <> 0 Then
                 If CFlexibleCerca.Checked = True Then
                     afegirResultat(lText)
                 Else
                     ' In exact mode a substring hit counts only when the whole word equals the
                     ' term, ignoring case.
-                    lCA = LCase(lCA)
+                    lTerme = LCase(lTerme)
                     If RTot.Checked Then
                         lParaules(0) = LCase(lParaules(0))
                         lParaules(3) = LCase(lParaules(3))
-                        If lCA = lParaules(0) Or lCA = lParaules(3) Then
+                        If lTerme = lParaules(0) Or lTerme = lParaules(3) Then
                             afegirResultat(lText)
                         End If
                     Else
                         lParaula = LCase(lParaula)
-                        If lCA = lParaula Then
+                        If lTerme = lParaula Then
                             afegirResultat(lText)
                         End If
                     End If
                 End If
             End If
         Loop
-        File.Close()
+        lFile.Close()
     End Sub
     Private Sub TCerca_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TCerca.KeyUp
         If e.KeyCode = Keys.Enter Then BCerca_Click(sender, e)
