@@ -160,8 +160,7 @@ Public Class targetes2
 
 
     Private Sub BGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BGuardar.Click
-        ' Style 1 shows OK and Cancel, and a result of 1 means OK.
-        If MsgBox("Guardar Canvis segur?", 1, "Guardar:") = 1 Then
+        If MsgBox("Guardar Canvis segur?", MsgBoxStyle.OkCancel, "Guardar:") = MsgBoxResult.Ok Then
             Dim lWriter As StreamWriter
             ' This overwrites the whole database with the text box contents, so edited lines must
             ' keep the tab-separated column layout.
@@ -357,7 +356,7 @@ Public Class targetes2
     ''' </summary>
     Private Sub GuardarConfig()
         Dim lFile As StreamWriter
-        lFile = File.CreateText(("/targetesconfig.txt"))
+        lFile = File.CreateText("/targetesconfig.txt")
         lFile.WriteLine(TextBoxConfig0.Text)
         lFile.WriteLine(TextBoxConfig1.Text)
         lFile.WriteLine(TextBoxConfig2.Text)
@@ -367,9 +366,8 @@ Public Class targetes2
         lFile.WriteLine(CheckBox2.Checked)
         lFile.WriteLine(CheckBox3.Checked)
         lFile.WriteLine(CheckBox4.Checked)
-        Dim lN As Int16
         ' Five dates follow, one per level, with index = level - 1.
-        For lN = 0 To 4 Step +1
+        For lN As Integer = 0 To 4
             lFile.WriteLine(gDataNivell(lN))
         Next
         lFile.Flush()
@@ -498,7 +496,7 @@ Public Class targetes2
             End If
             ' For example, card 3 with two alternatives out of 10 at this level shows "3(3) / 10".
             ' The bracket counts the card plus its alternatives.
-            LEstat.Text = (gTargetaActual(gNivell))
+            LEstat.Text = gTargetaActual(gNivell)
             If gNAlternatives > 0 Then
                 LEstat.Text &= "(" & gNAlternatives + 1 & ")"
             End If
@@ -672,7 +670,7 @@ Public Class targetes2
         If gTargetesTotal(gNivell) > 0 Then
             ' Level 5 is the top, so the card is not moved.
             If gNivell >= 5 Then
-                MsgBox("Aquesta paraula ja estava a l'últim nivell.", 64, "Felicitats !")
+                MsgBox("Aquesta paraula ja estava a l'últim nivell.", MsgBoxStyle.Information, "Felicitats !")
             Else
                 Modificar(True)
                 ' Back to the moved card's position, where the card that followed its group now
@@ -690,7 +688,7 @@ Public Class targetes2
         If gTargetesTotal(gNivell) > 0 Then
             ' Level 1 is the bottom, so the card is not moved.
             If gNivell <= 1 Then
-                MsgBox("Aquesta paraula ja estava al primer nivell.", 64, "Malament !")
+                MsgBox("Aquesta paraula ja estava al primer nivell.", MsgBoxStyle.Information, "Malament !")
             Else
                 Modificar(False)
                 gTargetaActual(gNivell) -= gNAlternatives
@@ -712,7 +710,7 @@ Public Class targetes2
 
     End Sub
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
-        MsgBox("Programa desarrollat per Dramelio Obderex." & Chr(13) & "Tots els drets Reservats" & Chr(13) & "Desarrollat per facilitar les colavoracions amb el diccionari GPL www.diccionari.de", 64, "En quant a Targetes..")
+        MsgBox("Programa desarrollat per Dramelio Obderex." & vbCr & "Tots els drets Reservats" & vbCr & "Desarrollat per facilitar les colavoracions amb el diccionari GPL www.diccionari.de", MsgBoxStyle.Information, "En quant a Targetes..")
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         TabControl1.SelectedIndex = 3
@@ -834,11 +832,11 @@ Public Class targetes2
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
-        Panel3.Visible = Not (CheckBox1.Checked)
+        Panel3.Visible = Not CheckBox1.Checked
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        Panel4.Visible = Not ((CheckBox2.Checked))
+        Panel4.Visible = Not CheckBox2.Checked
     End Sub
 
     Private Sub TabPage1_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage1.EnabledChanged
@@ -954,9 +952,9 @@ Public Class targetes2
             lb = CBool(lFile.ReadLine)
             ' CheckedChanged shifts controls by a fixed offset, so the value is assigned only
             ' when it differs. Assigning the same value must not shift the layout a second time.
-            If lb <> CBool(CheckBox3.Checked) Then CheckBox3.Checked = lb
+            If lb <> CheckBox3.Checked Then CheckBox3.Checked = lb
             lb = CBool(lFile.ReadLine)
-            If lb <> CBool(CheckBox4.Checked) Then CheckBox4.Checked = lb
+            If lb <> CheckBox4.Checked Then CheckBox4.Checked = lb
             gDataNivell(0) = CDate(lFile.ReadLine)
             gDataNivell(1) = CDate(lFile.ReadLine)
             gDataNivell(2) = CDate(lFile.ReadLine)
@@ -1000,7 +998,7 @@ Public Class targetes2
     ''' Two-letter spellings are folded before the umlaut letters, so both forms meet. For example,
     ''' "Grüße" and "Gruesse" both become "grusse".
     ''' </summary>
-    Public Function flexibleDe(ByVal Texte As String)
+    Public Function flexibleDe(ByVal Texte As String) As String
         Texte = LCase(Texte)
         Texte = Replace(Texte, "ae", "a")
         Texte = Replace(Texte, "oe", "o")
@@ -1016,7 +1014,7 @@ Public Class targetes2
     ''' Accents are dropped and the middle dot becomes a full stop. For example, "Col·lecció"
     ''' becomes "col.leccio".
     ''' </summary>
-    Public Function flexibleCa(ByVal Texte As String)
+    Public Function flexibleCa(ByVal Texte As String) As String
         Texte = LCase(Texte)
         Texte = Replace(Texte, "à", "a")
         Texte = Replace(Texte, "è", "e")
@@ -1034,7 +1032,7 @@ Public Class targetes2
     ''' <summary>
     ''' Appends one result line to TResultats. The line must have at least seven tab fields.
     ''' </summary>
-    Public Function afegirResultat(ByVal Resultat As String)
+    Public Sub afegirResultat(ByVal Resultat As String)
         Dim lParaules() = Split(Resultat, vbTab)
 
 #Region "parentesis"
@@ -1055,11 +1053,11 @@ Public Class targetes2
 #End Region
         ' When searching by DE, the Catalan side is listed before the German one.
         If RDe.Checked = True Then
-            TResultats.Text &= lParaules(2) & vbTab & lParaules(4) & lParaules(3) & lParaules(6) & vbTab & lParaules(1) & lParaules(0) & lParaules(5) & Chr(13) & Chr(10)
+            TResultats.Text &= lParaules(2) & vbTab & lParaules(4) & lParaules(3) & lParaules(6) & vbTab & lParaules(1) & lParaules(0) & lParaules(5) & vbCrLf
         Else
-            TResultats.Text &= lParaules(2) & vbTab & lParaules(1) & lParaules(0) & lParaules(5) & vbTab & lParaules(4) & lParaules(3) & lParaules(6) & Chr(13) & Chr(10)
+            TResultats.Text &= lParaules(2) & vbTab & lParaules(1) & lParaules(0) & lParaules(5) & vbTab & lParaules(4) & lParaules(3) & lParaules(6) & vbCrLf
         End If
-    End Function
+    End Sub
     Private Sub BCerca_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCerca.Click
         Dim lParaules() As String
         Dim lParaula As String
