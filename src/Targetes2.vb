@@ -993,7 +993,7 @@ Public Class targetes2
     End Sub
 
 
-#Region "date"
+#Region "Cerca"
     ''' <summary>
     ''' Two-letter spellings are folded before the umlaut letters, so both forms meet. For example,
     ''' "Grüße" and "Gruesse" both become "grusse".
